@@ -1,0 +1,2 @@
+CREATE TABLE users (username VARCHAR(50) PRIMARY KEY, userpass VARCHAR(50), reg_code VARCHAR(50));
+CREATE TABLE reg_codes (code VARCHAR(50) PRIMARY KEY);
